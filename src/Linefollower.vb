@@ -389,8 +389,8 @@ Public Class Linefollower
     Private Sub btnCheckStatus_Click(sender As Object, e As EventArgs) Handles btnCheckStatus.Click
         Try
             ' Discards whatever is already buffered so the text parsed by the timer belongs to
-            ' this request.
-            BluethOut.ReadExisting()
+            ' this request. Under Mono, ReadExisting on an empty buffer waits ReadTimeout and throws.
+            If BluethOut.BytesToRead > 0 Then BluethOut.ReadExisting()
             ' WriteLine adds the port's NewLine after the explicit vbCrLf, so every command sent
             ' by this form ends in CR LF plus NewLine.
             BluethOut.WriteLine("Status" & vbCrLf)
@@ -414,7 +414,7 @@ Public Class Linefollower
 
         Try
             timesTicked += 1
-            tbxStatus.AppendText(BluethOut.ReadExisting)
+            If BluethOut.BytesToRead > 0 Then tbxStatus.AppendText(BluethOut.ReadExisting)
             ' The first tick only collects the reply. Parsing happens on this tick and every later
             ' one, since timesTicked is not reset here.
             If Me.timesTicked > 1 Then

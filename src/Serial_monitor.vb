@@ -143,6 +143,8 @@ Public Class Serial_monitor
     ''' </summary>
     Public Function ReceivedSerialData() As String
         Try
+            ' Under Mono, ReadExisting on an empty buffer waits ReadTimeout and throws, so skip it.
+            If Linefollower.BluethOut.BytesToRead = 0 Then Return ""
             Dim ReceiveData As String = Linefollower.BluethOut.ReadExisting() 'Read the incoming data
             If ReceiveData Is Nothing Then 'if the answer is nothing the return the answer nothing
                 Return "nothing" & vbCrLf
