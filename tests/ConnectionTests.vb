@@ -1,5 +1,6 @@
 Imports System.IO
 
+<Collection("Program")>
 Public Class ConnectionTests
     <Fact>
     Public Sub ConnectOpensPortAndDisconnectClosesIt()

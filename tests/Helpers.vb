@@ -3,7 +3,23 @@ Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+''' <summary>Every test class is in this collection: one after another, around one program and stand-in.</summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramFixture)
+End Class
+
+Public Class ProgramFixture
+    Implements IDisposable
+
+    Public Sub New()
+        Ui.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        StandIn.Robot.Kill()
+    End Sub
+End Class
 
 ''' <summary>
 ''' Runs test steps on one UI thread, where the program's default form instances live, in a fresh
@@ -21,9 +37,6 @@ Module Ui
     End Function
 
     Public Function Run(Of T)(work As Func(Of T)) As T
-        SyncLock started
-            If invoker Is Nothing Then Start()
-        End SyncLock
         Dim result As T
         Dim failure As ExceptionDispatchInfo = Nothing
         invoker.Invoke(New MethodInvoker(Sub()
@@ -86,7 +99,7 @@ Module Ui
         Return main
     End Function
 
-    Private Sub Start()
+    Public Sub Start()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "linefollower-tests-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(folder, "C:/Program Files/Linefollower/Values"))
         Directory.CreateDirectory(Path.Combine(folder, "C:/Program Files/Linefollower/Settings"))
@@ -96,6 +109,8 @@ Module Ui
         uiThread.SetApartmentState(ApartmentState.STA)
         uiThread.Start()
         started.WaitOne()
+        ' The first show loads the settings, which may fail before any test queues its answers.
+        invoker.Invoke(New MethodInvoker(Sub() Forms().Linefollower.Show()))
     End Sub
 
     Private Sub Pump()
@@ -124,17 +139,17 @@ End Module
 ''' </summary>
 Module StandIn
     Private ReadOnly received As New List(Of String)
+    Public Robot As Process
 
     Public Sub Start(folder As String)
-        Dim robot As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Robot.exe") & """ COM8") With {
+        Robot = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Robot.exe") & """ COM8") With {
             .WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardOutput = True})
-        AddHandler robot.OutputDataReceived, Sub(sender, e)
+        AddHandler Robot.OutputDataReceived, Sub(sender, e)
                                                  SyncLock received
                                                      If e.Data IsNot Nothing AndAlso e.Data.StartsWith("< ") Then received.Add(e.Data.Substring(2))
                                                  End SyncLock
                                              End Sub
-        robot.BeginOutputReadLine()
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() robot.Kill()
+        Robot.BeginOutputReadLine()
         For i As Integer = 1 To 100
             If File.Exists(Path.Combine(folder, "COM8")) Then Return
             Thread.Sleep(100)

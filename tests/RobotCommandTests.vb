@@ -2,6 +2,7 @@ Imports System.Drawing
 Imports System.Globalization
 Imports System.Threading
 
+<Collection("Program")>
 Public Class RobotCommandTests
     <Fact>
     Public Sub SendButtonsSendValuesWithDotDecimalsUnderACommaCulture()

@@ -1,5 +1,6 @@
 Imports System.IO
 
+<Collection("Program")>
 Public Class StartTests
     ''' <summary>The program's own start, with the main form that MyApplication creates.</summary>
     Private Class Program
