@@ -75,18 +75,18 @@ Public Class MeasureSpeedTests
                    Assert.False(measure.btnLap.Enabled OrElse measure.tmrTime.Enabled)
                    Dim rows As String() = measure.tbxAverage.Lines
                    Assert.Equal("Lap:" & vbTab & "Time:" & vbTab & vbTab & "Speed lap:", rows(0))
-                   Dim lapSpeeds As New List(Of Double)
+                   Dim lapSpeeds As Single = 0
                    For lap As Integer = 1 To 10
                        Dim cells As String() = rows(lap).Split(vbTab(0))
                        Assert.Equal(CStr(lap), cells(0))
-                       lapSpeeds.Add(Double.Parse(cells(3)))
+                       lapSpeeds += Single.Parse(cells(3))
                    Next
                    Dim total As Integer = Milliseconds(rows(11).Substring("Total time: ".Length))
                    Assert.Equal("Laps: 10", rows(12))
                    Dim average As String = rows(13).Substring("Average lap time: ".Length)
                    Assert.InRange(Milliseconds(average), total \ 10 - 1, total \ 10 + 1)
                    Dim speed As Double = Double.Parse(rows(14).Split(" "c)(2))
-                   Assert.Equal(Math.Round(lapSpeeds.Average(), 2), speed, 2)
+                   Assert.Equal(Math.Round(lapSpeeds / 10, 2, MidpointRounding.AwayFromZero), speed, 3)
                    measure.btnSave.PerformClick()
                    Dim main As Besturing_linefollower.Linefollower = Forms().Linefollower
                    Assert.Equal({"Yes", "10", "4144", average}, {main.average, CStr(main.laps), main.track, main.time})
