@@ -29,6 +29,7 @@ End Class
 Module Ui
     Private ReadOnly started As New ManualResetEvent(False)
     Private invoker As Control
+    Private pumpFailure As Exception
     Private ReadOnly answers As New Queue(Of DialogResult)
     Private ReadOnly shown As New List(Of String)
 
@@ -109,18 +110,23 @@ Module Ui
         uiThread.SetApartmentState(ApartmentState.STA)
         uiThread.Start()
         started.WaitOne()
+        If pumpFailure IsNot Nothing Then Throw New InvalidOperationException("No UI thread", pumpFailure)
         ' The first show loads the settings, which may fail before any test queues its answers.
         invoker.Invoke(New MethodInvoker(Sub() Forms().Linefollower.Show()))
     End Sub
 
     Private Sub Pump()
-        invoker = New Control()
-        invoker.CreateControl()
-        Dim closer As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler closer.Tick, AddressOf AnswerMessageBoxes
-        closer.Start()
+        Try
+            invoker = New Control()
+            invoker.CreateControl()
+            Dim closer As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler closer.Tick, AddressOf AnswerMessageBoxes
+            closer.Start()
+        Catch ex As Exception
+            pumpFailure = ex
+        End Try
         started.Set()
-        Application.Run()
+        If pumpFailure Is Nothing Then Application.Run()
     End Sub
 
     Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
