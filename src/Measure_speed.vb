@@ -216,7 +216,6 @@ Public Class Measure_speed
             End If
             averageSpeed += speedlap
             tbxAverage.AppendText(NumberofLaps & vbTab & deltast & ":" & deltasec & ":" & deltahun & vbTab & vbTab & speedlap & vbNewLine)
-            btnCalculate.PerformClick()
             tmrTime.Stop()
             tbxAverage.Enabled = False
             btnLap.Enabled = False
@@ -247,6 +246,9 @@ Public Class Measure_speed
         minprev = min
         secprev = sec
         hunprev = hun
+        If NumberofLaps = 10 Then
+            btnCalculate.PerformClick()
+        End If
     End Sub
 
     Private Sub cbxAverage_CheckedChanged(sender As Object, e As EventArgs) Handles cbxAverage.CheckedChanged

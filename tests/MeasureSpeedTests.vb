@@ -82,6 +82,7 @@ Public Class MeasureSpeedTests
                        lapSpeeds += Single.Parse(cells(3))
                    Next
                    Dim total As Integer = Milliseconds(rows(11).Substring("Total time: ".Length))
+                   Assert.Equal(Milliseconds(measure.lblTimeMin.Text.Substring("Time: ".Length)), total)
                    Assert.Equal("Laps: 10", rows(12))
                    Dim average As String = rows(13).Substring("Average lap time: ".Length)
                    Assert.InRange(Milliseconds(average), total \ 10 - 1, total \ 10 + 1)
