@@ -77,10 +77,12 @@ Public Class Manual_Control_System
                 Linefollower.BluethOut.WriteLine("ManBest Stop" & vbNewLine)
                 AllReadyPushedB = 0
             End If
-            ' There is no flag check here, so releasing B always sends Forward.
+            ' Releasing B sends Forward only if the boost was accepted and Z is still held.
             If e.KeyCode.Equals(Keys.B) = True Then
                 pbxB.Visible = False
-                Linefollower.BluethOut.WriteLine("ManBest Forward" & vbNewLine)
+                If AllReadyPushedBoost = 1 And AllReadyPushedF = 1 Then
+                    Linefollower.BluethOut.WriteLine("ManBest Forward" & vbNewLine)
+                End If
                 AllReadyPushedBoost = 0
             End If
 

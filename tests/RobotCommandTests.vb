@@ -109,13 +109,20 @@ Public Class RobotCommandTests
                    Ui.Key(manual, Keys.B, release:=True)
                    Ui.Key(manual, Keys.Z, release:=True)
                    Assert.False(manual.pbxZ.Visible)
+                   ' B without a boost, or released after Z, leaves the robot rolling.
+                   Ui.Key(manual, Keys.B)
+                   Ui.Key(manual, Keys.B, release:=True)
+                   Ui.Key(manual, Keys.Z)
+                   Ui.Key(manual, Keys.B)
+                   Ui.Key(manual, Keys.Z, release:=True)
+                   Ui.Key(manual, Keys.B, release:=True)
                    For Each pressed As Keys In {Keys.S, Keys.Q, Keys.D, Keys.Space}
                        Ui.Key(manual, pressed)
                        Ui.Key(manual, pressed, release:=True)
                    Next
                    manual.Close()
                End Sub)
-        Assert.Equal({"ManBest Forward", "ManBest Boost", "ManBest Forward", "ManBest Roll", "ManBest Back", "ManBest Stop",
-                      "ManBest Left", "ManBest LeftNormal", "ManBest Right", "ManBest RightNormal", "ManBest Stop"}, StandIn.Commands(11))
+        Assert.Equal({"ManBest Forward", "ManBest Boost", "ManBest Forward", "ManBest Roll", "ManBest Forward", "ManBest Boost", "ManBest Roll", "ManBest Back", "ManBest Stop",
+                      "ManBest Left", "ManBest LeftNormal", "ManBest Right", "ManBest RightNormal", "ManBest Stop"}, StandIn.Commands(14))
     End Sub
 End Class
