@@ -391,6 +391,7 @@ Public Class Linefollower
             ' Discards whatever is already buffered so the text parsed by the timer belongs to
             ' this request. Under Mono, ReadExisting on an empty buffer waits ReadTimeout and throws.
             If BluethOut.BytesToRead > 0 Then BluethOut.ReadExisting()
+            timesTicked = 0
             ' WriteLine adds the port's NewLine after the explicit vbCrLf, so every command sent
             ' by this form ends in CR LF plus NewLine.
             BluethOut.WriteLine("Status" & vbCrLf)
@@ -415,8 +416,8 @@ Public Class Linefollower
         Try
             timesTicked += 1
             If BluethOut.BytesToRead > 0 Then tbxStatus.AppendText(BluethOut.ReadExisting)
-            ' The first tick only collects the reply. Parsing happens on this tick and every later
-            ' one, since timesTicked is not reset here.
+            ' The first tick of each check only collects the reply. Parsing happens on the second
+            ' tick and every later one, since timesTicked is only reset by Check status.
             If Me.timesTicked > 1 Then
                 Dim str() As String
                 str = Split(tbxStatus.Text, vbCrLf)
@@ -464,8 +465,10 @@ Public Class Linefollower
         Catch
             ' Stopping the timer here means nothing more is parsed until Check status is pressed
             ' again.
-            lblEfficiency.Text = lblEfficiency.Text + " Not updated!"
+            lblEfficiency.Text = lblEfficiency.Text.Replace(" Not updated!", "") + " Not updated!"
             tmrCheckingStatus.Stop()
+            ' The next check parses only its own reply.
+            tbxStatus.Clear()
         End Try
 
     End Sub

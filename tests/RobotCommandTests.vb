@@ -93,6 +93,18 @@ Public Class RobotCommandTests
                    main.btnStop.PerformClick()
                End Sub)
         Assert.Equal({"set speed 128", "set cycleTime 10", "start", "Status", "stop"}, StandIn.Commands(5))
+
+        ' The robot holds its reply back for the pause: after the first tick of a later check it is still
+        ' parsed, and checks that get no reply mark the label once.
+        For Each pause As Integer In {800, 1500, 1500, 0}
+            Process.Start("kill", "-STOP " & StandIn.Robot.Id).WaitForExit()
+            Ui.Run(Sub() main.btnCheckStatus.PerformClick())
+            Thread.Sleep(pause)
+            Process.Start("kill", "-CONT " & StandIn.Robot.Id).WaitForExit()
+            Assert.True(Ui.WaitUntil(Function() Not main.tmrCheckingStatus.Enabled))
+            Thread.Sleep(300)
+            Assert.EndsWith(If(pause = 1500, "% Not updated!", "%"), Ui.Run(Function() main.lblEfficiency.Text))
+        Next
     End Sub
 
     <Fact>
