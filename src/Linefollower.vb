@@ -62,6 +62,8 @@ Public Class Linefollower
     End Sub
     Sub connectionLost()
         Serial_monitor.tbxSerialMonitor.AppendText(vbCrLf + "Closing Bluetooth Serial" + vbCrLf)
+        ' A failed send leaves the port open, and an open port cannot be configured to reconnect.
+        BluethOut.Close()
         nudKp.Enabled = False
         nudKi.Enabled = False
         nudKd.Enabled = False

@@ -35,6 +35,24 @@ Public Class ConnectionTests
     End Sub
 
     <Fact>
+    Public Sub SendOverADroppedLinkReconnectsOnYes()
+        Ui.Answer(DialogResult.Yes)
+        Dim main As Besturing_linefollower.Linefollower = Ui.Run(Function() Ui.Connected())
+        StandIn.Robot.Kill()
+        StandIn.Robot.WaitForExit()
+        File.Delete("COM8")
+        StandIn.Start(Environment.CurrentDirectory)
+        StandIn.Clear()
+        Ui.Run(Sub()
+                   main.btnEEPROM.PerformClick()
+                   Assert.True(main.BluethOut.IsOpen AndAlso main.tsmiDisconnect.Enabled AndAlso main.btnEEPROM.Enabled)
+                   main.btnEEPROM.PerformClick()
+               End Sub)
+        Assert.Single(Ui.Messages())
+        Assert.Equal({"WriteToEEPROM"}, StandIn.Commands(1))
+    End Sub
+
+    <Fact>
     Public Sub BluetoothSettingsShowAndChange()
         Ui.Answer(DialogResult.No)
         Ui.Run(Sub()
