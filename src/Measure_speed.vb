@@ -207,12 +207,17 @@ Public Class Measure_speed
             deltast = min - minprev
             deltasec = sec - secprev
             ' hun holds milliseconds, so a negative difference borrows 1000 ms and one second.
-            ' Example: previous 0:05:900, now 0:09:100 gives 3 s and 200 ms.
+            ' Example: previous 0:05:900, now 0:09:100 gives 3 s and 200 ms. Seconds borrow a
+            ' minute the same way: previous 0:59:000, now 1:01:000 gives 2 s.
             If hun >= hunprev Then
                 deltahun = hun - hunprev
             Else
                 deltahun = 1000 - hunprev + hun
                 deltasec = deltasec - 1
+            End If
+            If deltasec < 0 Then
+                deltasec = deltasec + 60
+                deltast = deltast - 1
             End If
             averageSpeed += speedlap
             tbxAverage.AppendText(NumberofLaps & vbTab & deltast & ":" & deltasec & ":" & deltahun & vbTab & vbTab & speedlap & vbNewLine)
@@ -236,6 +241,10 @@ Public Class Measure_speed
             Else
                 deltahun = 1000 - hunprev + hun
                 deltasec = deltasec - 1
+            End If
+            If deltasec < 0 Then
+                deltasec = deltasec + 60
+                deltast = deltast - 1
             End If
             averageSpeed += speedlap
             tbxAverage.AppendText(NumberofLaps & vbTab & deltast & ":" & deltasec & ":" & deltahun & vbTab & vbTab & speedlap & vbNewLine)
@@ -302,7 +311,7 @@ Public Class Measure_speed
         '1 second from remaining time
         sec2 = Int(time - (min2 * 60))
         'rest of time in ms
-        hun2 = Int((time - Int(time)) * 1000)
+        hun2 = Math.Round((time - Int(time)) * 1000)
         Dim avtime As String
         avtime = (min2 & ":" & sec2 & ":" & hun2)
         Return avtime

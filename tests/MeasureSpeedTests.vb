@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.Threading
 
 <Collection("Program")>
@@ -65,7 +66,14 @@ Public Class MeasureSpeedTests
                    measure.cbxAverage.Checked = True
                    measure.btnStartStop.PerformClick()
                End Sub)
+        ' The run is set back to 0:30, 1:10, 1:30 and 2:10 before laps 1, 2, 9 and 10, so laps 2 and 10 cross a minute.
+        Dim started As FieldInfo = GetType(Besturing_linefollower.Measure_speed).GetField("Time", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim clockAt As New Dictionary(Of Integer, Integer) From {{1, 30}, {2, 70}, {9, 90}, {10, 130}}
         For lap As Integer = 1 To 10
+            If clockAt.ContainsKey(lap) Then
+                Dim begun As DateTime = DateTime.Now.AddSeconds(-clockAt(lap))
+                Ui.Run(Sub() started.SetValue(Forms().Measure_speed, begun))
+            End If
             Thread.Sleep(60)
             Ui.Run(Sub() Forms().Measure_speed.btnLap.PerformClick())
         Next
@@ -79,6 +87,8 @@ Public Class MeasureSpeedTests
                    For lap As Integer = 1 To 10
                        Dim cells As String() = rows(lap).Split(vbTab(0))
                        Assert.Equal(CStr(lap), cells(0))
+                       Assert.DoesNotContain("-", cells(1))
+                       If lap = 2 Or lap = 10 Then Assert.InRange(Milliseconds(cells(1)), 39000, 41000)
                        lapSpeeds += Single.Parse(cells(3))
                    Next
                    Dim total As Integer = Milliseconds(rows(11).Substring("Total time: ".Length))
