@@ -32,6 +32,10 @@ Public Class ChangeHistoryFilePath
     
     Private Sub btnSaveChanges_Click(sender As Object, e As EventArgs) Handles btnSaveChanges.Click
         Dim Map As String
+        If cbxDrives.SelectedItem Is Nothing Then
+            MessageBox.Show("No drive is chosen.", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         ' Example: drive "D:\" and folder "Robot" give "D:\Robot", so values go to
         ' "D:\Robot\Values\Values.txt".
         Map = cbxDrives.SelectedItem & tbxMap.Text

@@ -48,8 +48,11 @@ Public Class FileTests
                    Dim main As Besturing_linefollower.Linefollower = Ui.Connected()
                    main.tsmiChangeHistoryFilePath.PerformClick()
                    Dim change As Besturing_linefollower.ChangeHistoryFilePath = Forms().ChangeHistoryFilePath
-                   change.cbxDrives.SelectedItem = "C:\"
+                   Dim before As String = main.SaveDirectionHistory
                    change.tbxMap.Text = "Robot"
+                   change.btnSaveChanges.PerformClick()
+                   Assert.Equal(before, main.SaveDirectionHistory)
+                   change.cbxDrives.SelectedItem = "C:\"
                    change.btnSaveChanges.PerformClick()
                    Assert.Equal("C:\Robot", change.lblFileDirection.Text)
                    Assert.Equal("C:\Robot\Values\Values.txt", main.SaveDirectionHistory)
@@ -59,6 +62,7 @@ Public Class FileTests
                    main.btnSaveHistory.PerformClick()
                    main.btnSaveHistory.PerformClick()
                End Sub)
+        Assert.Equal("No drive is chosen.", Ui.Messages()(0))
         Assert.True(File.Exists("C:/Robot/Settings/Settings.txt"))
         Assert.True(File.Exists("C:/Robot/Values/Values.txt"))
     End Sub
