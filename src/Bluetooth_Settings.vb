@@ -15,7 +15,7 @@ Public Class Bluetooth_Settings
             MessageBox.Show("No COM port is entered.", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ErrorCode1 = True
         Else
-            If IsNumeric(tbxComPort.Text) Then
+            If Not tbxComPort.Text Like "*[!0-9]*" Then
                 ErrorCode1 = False
             Else
                 MessageBox.Show("COM port has to be numerical." & vbNewLine & "Only enter the number do not type COM.", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
