@@ -3,7 +3,7 @@ Public Class Measure_speed
     Dim timeMin As Integer = 0
     Dim timeSec As Integer = 0
     Dim timeHun As Integer = 0
-    Dim Time As DateTime = New DateTime
+    Dim startTime As DateTime = New DateTime
     Dim min As Integer
     Dim sec As Integer
     Dim hun As Integer
@@ -70,11 +70,10 @@ Public Class Measure_speed
 
         ' The display is computed from the clock since Start was pressed, not from the tick
         ' counters. min, sec and hun keep the last shown value for Lap, Calculate and Save.
-        Dim Audjtime As DateTime = DateTime.Now
-        Dim RunTime As TimeSpan = Audjtime.Subtract(Time)
-        min = RunTime.Minutes.ToString
-        sec = RunTime.Seconds.ToString
-        hun = RunTime.Milliseconds.ToString
+        Dim RunTime As TimeSpan = DateTime.Now.Subtract(startTime)
+        min = RunTime.Minutes
+        sec = RunTime.Seconds
+        hun = RunTime.Milliseconds
 
         If min < 10 Then
             minstr = "0" & min
@@ -106,7 +105,7 @@ Public Class Measure_speed
                 timeMin = 0
                 timeSec = 0
                 timeHun = 0
-                Time = DateTime.Now
+                startTime = DateTime.Now
                 tmrTime.Start()
                 btnStartStop.Text = "Stop"
                 btnLap.Enabled = True
@@ -127,7 +126,7 @@ Public Class Measure_speed
                 timeMin = 0
                 timeSec = 0
                 timeHun = 0
-                Time = DateTime.Now
+                startTime = DateTime.Now
                 tmrTime.Start()
                 btnStartStop.Text = "Stop"
                 btnCalculate.Enabled = True
@@ -170,17 +169,16 @@ Public Class Measure_speed
     ''' </summary>
     Public Function calculateTime()
         Dim mintosecond As Integer = ((min * 60) + sec) * 1000
-        Dim Time As Integer = mintosecond + hun
-        Return Time
+        Return mintosecond + hun
     End Function
 
     ''' <summary>
     ''' Track length is in mm and time in ms, and mm/ms equals m/s. Example: 4144 mm over 8000 ms
     ''' gives 0.518, shown as 0.52.
     ''' </summary>
-    Public Function CalculateSpeed(Timela)
+    Public Function CalculateSpeed(timeInMs)
         Dim speed As Single = 0
-        speed = trackLength / Timela
+        speed = trackLength / timeInMs
         speed = Math.Round(speed, 2, MidpointRounding.AwayFromZero)
         Return speed
     End Function
@@ -201,10 +199,10 @@ Public Class Measure_speed
         ElseIf NumberofLaps = 10 Then
             Dim Time As Integer = (((min * 60) + sec) * 1000 + hun) - Timeprev
             speedlap = CalculateSpeed(Time)
-            Dim deltast As Integer
+            Dim deltamin As Integer
             Dim deltasec As Integer
             Dim deltahun As Integer
-            deltast = min - minprev
+            deltamin = min - minprev
             deltasec = sec - secprev
             ' hun holds milliseconds, so a negative difference borrows 1000 ms and one second.
             ' Example: previous 0:05:900, now 0:09:100 gives 3 s and 200 ms. Seconds borrow a
@@ -217,10 +215,10 @@ Public Class Measure_speed
             End If
             If deltasec < 0 Then
                 deltasec = deltasec + 60
-                deltast = deltast - 1
+                deltamin = deltamin - 1
             End If
             averageSpeed += speedlap
-            tbxAverage.AppendText(NumberofLaps & vbTab & deltast & ":" & deltasec & ":" & deltahun & vbTab & vbTab & speedlap & vbNewLine)
+            tbxAverage.AppendText(NumberofLaps & vbTab & deltamin & ":" & deltasec & ":" & deltahun & vbTab & vbTab & speedlap & vbNewLine)
             tmrTime.Stop()
             tbxAverage.Enabled = False
             btnLap.Enabled = False
@@ -231,10 +229,10 @@ Public Class Measure_speed
         Else
             Dim Time As Integer = (((min * 60) + sec) * 1000 + hun) - Timeprev
             speedlap = CalculateSpeed(Time)
-            Dim deltast As Integer
+            Dim deltamin As Integer
             Dim deltasec As Integer
             Dim deltahun As Integer
-            deltast = min - minprev
+            deltamin = min - minprev
             deltasec = sec - secprev
             If hun >= hunprev Then
                 deltahun = hun - hunprev
@@ -244,10 +242,10 @@ Public Class Measure_speed
             End If
             If deltasec < 0 Then
                 deltasec = deltasec + 60
-                deltast = deltast - 1
+                deltamin = deltamin - 1
             End If
             averageSpeed += speedlap
-            tbxAverage.AppendText(NumberofLaps & vbTab & deltast & ":" & deltasec & ":" & deltahun & vbTab & vbTab & speedlap & vbNewLine)
+            tbxAverage.AppendText(NumberofLaps & vbTab & deltamin & ":" & deltasec & ":" & deltahun & vbTab & vbTab & speedlap & vbNewLine)
         End If
         ' Keep the cumulative time of this press so the next lap can subtract it. Calculate reads
         ' minprev, secprev and hunprev as the total time.
@@ -283,7 +281,6 @@ Public Class Measure_speed
             Dim speed As Single = CalculateSpeed(time)
             lblSpeed.Text = "Speed: " & speed & " m/s"
             btnSave.Enabled = True
-            btnSave.Enabled = True
         End If
     End Sub
 
@@ -312,8 +309,6 @@ Public Class Measure_speed
         sec2 = Int(time - (min2 * 60))
         'rest of time in ms
         hun2 = Math.Round((time - Int(time)) * 1000)
-        Dim avtime As String
-        avtime = (min2 & ":" & sec2 & ":" & hun2)
-        Return avtime
+        Return min2 & ":" & sec2 & ":" & hun2
     End Function
 End Class

@@ -67,7 +67,7 @@ Public Class MeasureSpeedTests
                    measure.btnStartStop.PerformClick()
                End Sub)
         ' The run is set back to 0:30, 1:10, 1:30 and 2:10 before laps 1, 2, 9 and 10, so laps 2 and 10 cross a minute.
-        Dim started As FieldInfo = GetType(Besturing_linefollower.Measure_speed).GetField("Time", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim started As FieldInfo = GetType(Besturing_linefollower.Measure_speed).GetField("startTime", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim clockAt As New Dictionary(Of Integer, Integer) From {{1, 30}, {2, 70}, {9, 90}, {10, 130}}
         For lap As Integer = 1 To 10
             If clockAt.ContainsKey(lap) Then
