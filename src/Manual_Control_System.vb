@@ -52,8 +52,8 @@ Public Class Manual_Control_System
         Catch ex As Exception
             ' Any exception from a write counts as a lost connection. No closes this window and
             ' reports the loss. Yes reports it, then clicks Connect again.
-            Dim result1 As DialogResult = MessageBox.Show("Connection lost." & vbNewLine & "Ceck if bluetooth device is on." & vbNewLine & "Try to reconnect?", "ERROR", MessageBoxButtons.YesNo, MessageBoxIcon.Error)
-            If result1 = DialogResult.No Then
+            Dim answer As DialogResult = MessageBox.Show("Connection lost." & vbNewLine & "Ceck if bluetooth device is on." & vbNewLine & "Try to reconnect?", "ERROR", MessageBoxButtons.YesNo, MessageBoxIcon.Error)
+            If answer = DialogResult.No Then
                 Close()
                 Linefollower.connectionLost()
             Else
@@ -102,8 +102,8 @@ Public Class Manual_Control_System
                 AllReadyPushedS = 0
             End If
         Catch ex As Exception
-            Dim result1 As DialogResult = MessageBox.Show("Connection lost." & vbNewLine & "Ceck if bluetooth device is on." & vbNewLine & "Try to reconnect?", "ERROR", MessageBoxButtons.YesNo, MessageBoxIcon.Error)
-            If result1 = DialogResult.No Then
+            Dim answer As DialogResult = MessageBox.Show("Connection lost." & vbNewLine & "Ceck if bluetooth device is on." & vbNewLine & "Try to reconnect?", "ERROR", MessageBoxButtons.YesNo, MessageBoxIcon.Error)
+            If answer = DialogResult.No Then
                 Close()
                 Linefollower.connectionLost()
             Else
