@@ -235,8 +235,7 @@ Public Class Linefollower
     'History
     Private Sub btnLoadHistory_Click(sender As Object, e As EventArgs) Handles btnLoadHistory.Click
         Try
-            Dim out As String = My.Computer.FileSystem.ReadAllText(SaveDirectionHistory)
-            tbxHistory.Text = out
+            tbxHistory.Text = My.Computer.FileSystem.ReadAllText(SaveDirectionHistory)
             ' AppendText leaves the caret at the end, so the newest record is scrolled into view.
             tbxHistory.AppendText(vbCrLf)
             tbxHistory.ScrollToCaret()
@@ -266,9 +265,9 @@ Public Class Linefollower
                 ' Record layout: a star line, one tab-separated row (Kp, Ki, Kd, speed, average,
                 ' laps, track, set speed, cycle time, time), a "Remarks:" line, then a closing
                 ' star line.
-                Dim Setting As String = indicator + vbCrLf + Kp + vbTab + Ki + vbTab + Kd + vbTab + speedText + vbTab + vbTab + average + vbTab + vbTab & laps & vbTab & track & vbTab + vbTab + setSpeed + vbTab + Cycletime + vbTab + vbTab + time & vbCrLf & "Remarks: " & remarks & vbCrLf & indicator & vbCrLf
+                Dim record As String = indicator + vbCrLf + Kp + vbTab + Ki + vbTab + Kd + vbTab + speedText + vbTab + vbTab + average + vbTab + vbTab & laps & vbTab & track & vbTab + vbTab + setSpeed + vbTab + Cycletime + vbTab + vbTab + time & vbCrLf & "Remarks: " & remarks & vbCrLf & indicator & vbCrLf
                 ' True appends, so earlier runs stay in the file.
-                My.Computer.FileSystem.WriteAllText(SaveDirectionHistory, Setting, True)
+                My.Computer.FileSystem.WriteAllText(SaveDirectionHistory, record, True)
                 tbxRemarks.Clear()
                 gbxRemarks.Visible = False
                 tbxRemarks.Visible = False
