@@ -109,9 +109,8 @@ Public Class Serial_monitor
                 tbxSerialMonitor.AppendText("zero" + Chr(9) + Chr(9) + Chr(9) + "-->" + Chr(9) + "Reset the linefollower to zero when driven of line" & vbCrLf)
                 tbxSerialMonitor.AppendText(Echo & vbCrLf)
             Else 'If the command is not a possible command written above than it will send the command to the linefollower
-                Dim SendingString As String = tbxSendCommand.Text 'Send the message
                 ' Any text that is not a local command is passed on unchanged to the linefollower.
-                Linefollower.BluethOut.WriteLine(SendingString & vbCrLf)
+                Linefollower.BluethOut.WriteLine(tbxSendCommand.Text & vbCrLf) 'Send the message
             End If
             ' This runs only on success, so a failed command stays in the box to be sent again.
             tbxSendCommand.Clear() 'Clear the textbox
@@ -133,7 +132,6 @@ Public Class Serial_monitor
         ' The field keeps only the latest chunk read, not the whole history.
         receivedData = ReceivedSerialData() ' Save the receiveddata
         tbxSerialMonitor.AppendText(receivedData)     'appends the data to the text already in the textbox
-        tbxSerialMonitor.AppendText("")
         tbxSerialMonitor.ScrollToCaret() 'Scroll down to show the last information
     End Sub
 
